@@ -1,0 +1,24 @@
+Imports CRET.Interfaces
+Imports CRET.Project
+Public Class frmMainOptions
+    Private sMainoptions As MainOptions
+    Private Sub frmMainOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        sMainoptions = ApplicationServices.GetInstance.GetService(GetType(IMainOptions))
+        ckbx_isCalcButton.Checked = sMainoptions.ShowCalcButton
+    End Sub
+
+    Private Sub btn_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_cancel.Click
+        ' Hiding keeps this instance, so Load will not run again when it is reshown.
+        Me.Hide()
+    End Sub
+
+    Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
+        ' Only OK writes the checkbox into the shared options; Cancel leaves them unchanged.
+        SetOptions()
+        Me.Hide()
+    End Sub
+
+    Private Sub SetOptions()
+        sMainoptions.ShowCalcButton = ckbx_isCalcButton.Checked
+    End Sub
+End Class
