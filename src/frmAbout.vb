@@ -53,8 +53,8 @@ Public Class frmAbout
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         lbl_Version.Text = CRETGlobal.ProductName()
-        LinkLabel_Mail.Text = EMailAdress()
-        LinkLabel_Web.Text = InternetAdress()
+        LinkLabel_Mail.Text = CRETGlobal.EMailAdress()
+        LinkLabel_Web.Text = CRETGlobal.InternetAdress()
 
         ' Both buttons start disabled and hidden, whatever the designer set.
         Me.BtnInfo.Enabled = False

@@ -2,16 +2,16 @@
 
 Imports CRET.Interfaces
 Imports CRET.Project
-Imports SellaVia.Measurement
-Imports SellaVia.Common
-Imports SellaVia.Windows
-Imports SellaVia.Data
+Imports HDFrame.Measurement
+Imports HDFrame.Common
+Imports HDFrame.Windows
+Imports HDFrame.Data
 
 #End Region
 
 Partial Public Class frmInput
     Inherits System.Windows.Forms.Form
-    Implements SellaVia.Data.IDataSelectedElementHandling, SellaVia.Common.IView
+    Implements HDFrame.Data.IDataSelectedElementHandling, HDFrame.Common.IView
 
 #Region "   Event handling on GeoTab"
 
@@ -91,8 +91,8 @@ Partial Public Class frmInput
     ''' </summary>
     Private Sub GeoCom1UnitKindComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeoCom1UnitKindComboBox.SelectedIndexChanged
         If Not sender Is Nothing AndAlso Not e Is Nothing Then
-            If Not _locPos.Geometry.Component1.ConstrUnitKind = CInt(CType(GeoCom1UnitKindComboBox.SelectedItem, SellaVia.ValueListItem).Value) Then
-                _locPos.Geometry.Component1.ConstrUnitKind = CInt(CType(GeoCom1UnitKindComboBox.SelectedItem, SellaVia.ValueListItem).Value)
+            If Not _locPos.Geometry.Component1.ConstrUnitKind = CInt(CType(GeoCom1UnitKindComboBox.SelectedItem, HDFrame.ValueListItem).Value) Then
+                _locPos.Geometry.Component1.ConstrUnitKind = CInt(CType(GeoCom1UnitKindComboBox.SelectedItem, HDFrame.ValueListItem).Value)
                 FillGeoCom2UnitKindComboBox()
 
             End If
@@ -118,8 +118,8 @@ Partial Public Class frmInput
         For Each unit As UnitKind In System.Enum.GetValues(GetType(UnitKind))
             If Not unit = UnitKind.NotDefined Then
 
-                Dim unitItem As New SellaVia.ValueListItem
-                unitItem.Text = My.Resources.ResourceManager.GetString(SellaVia.DescriptionAttribute.GetDescription(unit))
+                Dim unitItem As New HDFrame.ValueListItem
+                unitItem.Text = My.Resources.ResourceManager.GetString(HDFrame.DescriptionAttribute.GetDescription(unit))
                 unitItem.Value = unit
 
                 GeoCom1UnitKindComboBox.Items.Add(unitItem)
@@ -199,8 +199,8 @@ Partial Public Class frmInput
     ''' </summary>
     Private Sub GeoCom2UnitKindComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeoCom2UnitKindComboBox.SelectedIndexChanged
         If Not sender Is Nothing AndAlso Not e Is Nothing Then
-            If Not _locPos.Geometry.Component2.ConstrUnitKind = CInt(CType(GeoCom2UnitKindComboBox.SelectedItem, SellaVia.ValueListItem).Value) Then
-                _locPos.Geometry.Component2.ConstrUnitKind = CInt(CType(GeoCom2UnitKindComboBox.SelectedItem, SellaVia.ValueListItem).Value)
+            If Not _locPos.Geometry.Component2.ConstrUnitKind = CInt(CType(GeoCom2UnitKindComboBox.SelectedItem, HDFrame.ValueListItem).Value) Then
+                _locPos.Geometry.Component2.ConstrUnitKind = CInt(CType(GeoCom2UnitKindComboBox.SelectedItem, HDFrame.ValueListItem).Value)
             End If
             GeoCo2LenNumEdit.Text = _locPos.Geometry.Component2.len(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit))
             GeoCo2WidthNumEdit.Text = _locPos.Geometry.Component2.Width(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit))
@@ -224,8 +224,8 @@ Partial Public Class frmInput
         For Each unit As UnitKind In unitKinds
             If Not unit = UnitKind.NotDefined Then
 
-                Dim unitItem As New SellaVia.ValueListItem
-                unitItem.Text = My.Resources.ResourceManager.GetString(SellaVia.DescriptionAttribute.GetDescription(unit))
+                Dim unitItem As New HDFrame.ValueListItem
+                unitItem.Text = My.Resources.ResourceManager.GetString(HDFrame.DescriptionAttribute.GetDescription(unit))
                 unitItem.Value = unit
 
                 GeoCom2UnitKindComboBox.Items.Add(unitItem)

@@ -1,6 +1,6 @@
-Imports SellaVia.Common
-Imports SellaVia.Data
-Imports SellaVia.Measurement
+Imports HDFrame.Common
+Imports HDFrame.Data
+Imports HDFrame.Measurement
 Imports CRET.Interfaces
 Imports CRET.Guards
 Imports CRET.Project

@@ -1,4 +1,4 @@
-Imports SellaVia.Windows
+Imports HDFrame.Windows
 Imports System.Windows.Forms
 Imports UtilCSharp.FormUtilities
 
@@ -18,7 +18,7 @@ Partial Class frmInput
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.Line3D2 = New SellaVia.Windows.Line3D()
+        Me.Line3D2 = New HDFrame.Windows.Line3D()
         Me.ReceivePositionButton = New System.Windows.Forms.Button()
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.tc_frmInput = New System.Windows.Forms.TabControl()
@@ -28,14 +28,14 @@ Partial Class frmInput
         Me.DesignCodeComboBox = New System.Windows.Forms.ImageCombo()
         Me.DesignCodeImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.Label9 = New System.Windows.Forms.Label()
-        Me.Line3D5 = New SellaVia.Windows.Line3D()
+        Me.Line3D5 = New HDFrame.Windows.Line3D()
         Me.Label10 = New System.Windows.Forms.Label()
-        Me.PositionTextBox = New SellaVia.Windows.NumEditNL()
+        Me.PositionTextBox = New HDFrame.Windows.NumEditNL()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.Label12 = New System.Windows.Forms.Label()
-        Me.Line3D6 = New SellaVia.Windows.Line3D()
-        Me.CountNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.CommentTextBox = New SellaVia.Windows.NumEditNL()
+        Me.Line3D6 = New HDFrame.Windows.Line3D()
+        Me.CountNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.CommentTextBox = New HDFrame.Windows.NumEditNL()
         Me.tp_geometry = New System.Windows.Forms.TabPage()
         Me.GeometriesBackButton = New System.Windows.Forms.Button()
         Me.GeometryForwardButton = New System.Windows.Forms.Button()
@@ -44,50 +44,50 @@ Partial Class frmInput
         Me.ckbx_ConcretCovEqual = New System.Windows.Forms.CheckBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.GeoCo2LenNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoCo1LenNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoCo1WidthNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoCo2WidthNumEdit = New SellaVia.Windows.NumEditNL()
+        Me.GeoCo2LenNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoCo1LenNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoCo1WidthNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoCo2WidthNumEdit = New HDFrame.Windows.NumEditNL()
         Me.gpBx_UnitJointLengthMode = New System.Windows.Forms.GroupBox()
         Me.GeoUnitCalcModAutoButton = New System.Windows.Forms.RadioButton()
         Me.GeoUnitCalcModeManButton = New System.Windows.Forms.RadioButton()
-        Me.GeoCom2HightNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoCo1HightNumEdit = New SellaVia.Windows.NumEditNL()
+        Me.GeoCom2HightNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoCo1HightNumEdit = New HDFrame.Windows.NumEditNL()
         Me.GeoUnitJointWidthComboBox = New System.Windows.Forms.ComboBox()
         Me.GeoCom1UnitKindComboBox = New System.Windows.Forms.ComboBox()
         Me.GeoCom2UnitKindComboBox = New System.Windows.Forms.ComboBox()
         Me.GeoComCoCoLabel = New System.Windows.Forms.Label()
-        Me.GeoUniDisYIndexLabel = New SellaVia.Windows.IndexLabel()
-        Me.GeoUniWidthIndexLabel = New SellaVia.Windows.IndexLabel()
-        Me.GeoUniLenIndexLabel = New SellaVia.Windows.IndexLabel()
-        Me.GeoUniDisXIndexLabel = New SellaVia.Windows.IndexLabel()
-        Me.GeoComCoCoUpIndexLabel = New SellaVia.Windows.IndexLabel()
-        Me.GeoComCoCoDownIndexLabel = New SellaVia.Windows.IndexLabel()
+        Me.GeoUniDisYIndexLabel = New HDFrame.Windows.IndexLabel()
+        Me.GeoUniWidthIndexLabel = New HDFrame.Windows.IndexLabel()
+        Me.GeoUniLenIndexLabel = New HDFrame.Windows.IndexLabel()
+        Me.GeoUniDisXIndexLabel = New HDFrame.Windows.IndexLabel()
+        Me.GeoComCoCoUpIndexLabel = New HDFrame.Windows.IndexLabel()
+        Me.GeoComCoCoDownIndexLabel = New HDFrame.Windows.IndexLabel()
         Me.GeoUniFireResComboBox = New System.Windows.Forms.ComboBox()
         Me.GeoCo2CoClassComboBox = New System.Windows.Forms.ComboBox()
-        Me.GeoCo2CoCoNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoCo2CoCoUpNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoUniLenNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoCo2CoCoDownNumEdit = New SellaVia.Windows.NumEditNL()
+        Me.GeoCo2CoCoNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoCo2CoCoUpNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoUniLenNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoCo2CoCoDownNumEdit = New HDFrame.Windows.NumEditNL()
         Me.GeoUniFireResLabel = New System.Windows.Forms.Label()
-        Me.GeoUniDisXNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoUniDisYNumEdit = New SellaVia.Windows.NumEditNL()
+        Me.GeoUniDisXNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoUniDisYNumEdit = New HDFrame.Windows.NumEditNL()
         Me.GeoUnitJointLabel = New System.Windows.Forms.Label()
         Me.GeoCo2Label = New System.Windows.Forms.Label()
         Me.GeoCo1ConClassComboBox = New System.Windows.Forms.ComboBox()
-        Me.GeoCo1CoCoUpNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoCo1CoCoDownNumEdit = New SellaVia.Windows.NumEditNL()
-        Me.GeoCom1LenLabel = New SellaVia.Windows.IndexLabel()
-        Me.GeoCom1WidthLabel = New SellaVia.Windows.IndexLabel()
-        Me.GeoCom1HightLabel = New SellaVia.Windows.IndexLabel()
+        Me.GeoCo1CoCoUpNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoCo1CoCoDownNumEdit = New HDFrame.Windows.NumEditNL()
+        Me.GeoCom1LenLabel = New HDFrame.Windows.IndexLabel()
+        Me.GeoCom1WidthLabel = New HDFrame.Windows.IndexLabel()
+        Me.GeoCom1HightLabel = New HDFrame.Windows.IndexLabel()
         Me.GeoCo1Label = New System.Windows.Forms.Label()
-        Me.Line3D3 = New SellaVia.Windows.Line3D()
+        Me.Line3D3 = New HDFrame.Windows.Line3D()
         Me.tp_loads = New System.Windows.Forms.TabPage()
         Me.GeometryContinueButton = New System.Windows.Forms.Button()
         Me.GeometryBackButton = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.lbl_pointloads = New SellaVia.Windows.IndexLabel()
-        Me.lbl_lineLoads = New SellaVia.Windows.IndexLabel()
+        Me.lbl_pointloads = New HDFrame.Windows.IndexLabel()
+        Me.lbl_lineLoads = New HDFrame.Windows.IndexLabel()
         Me.LoadPointWorkOnButton = New System.Windows.Forms.Button()
         Me.ButtonLoadPointDelete = New System.Windows.Forms.Button()
         Me.LoadPointAddButton = New System.Windows.Forms.Button()
@@ -286,7 +286,7 @@ Partial Class frmInput
         resources.ApplyResources(Me.PositionTextBox, "PositionTextBox")
         Me.PositionTextBox.Name = "PositionTextBox"
         Me.PositionTextBox.Value = 1.0R
-        Me.PositionTextBox.ValueType = SellaVia.Windows.NumEditNL.EditType.StringType
+        Me.PositionTextBox.ValueType = HDFrame.Windows.NumEditNL.EditType.StringType
         '
         'Label11
         '
@@ -313,14 +313,14 @@ Partial Class frmInput
         resources.ApplyResources(Me.CountNumEdit, "CountNumEdit")
         Me.CountNumEdit.Name = "CountNumEdit"
         Me.CountNumEdit.Value = 1.0R
-        Me.CountNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.IntegerType
+        Me.CountNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.IntegerType
         '
         'CommentTextBox
         '
         resources.ApplyResources(Me.CommentTextBox, "CommentTextBox")
         Me.CommentTextBox.Name = "CommentTextBox"
         Me.CommentTextBox.Value = 0.0R
-        Me.CommentTextBox.ValueType = SellaVia.Windows.NumEditNL.EditType.StringType
+        Me.CommentTextBox.ValueType = HDFrame.Windows.NumEditNL.EditType.StringType
         '
         'tp_geometry
         '
@@ -421,28 +421,28 @@ Partial Class frmInput
         resources.ApplyResources(Me.GeoCo2LenNumEdit, "GeoCo2LenNumEdit")
         Me.GeoCo2LenNumEdit.Name = "GeoCo2LenNumEdit"
         Me.GeoCo2LenNumEdit.Value = 1.0R
-        Me.GeoCo2LenNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo2LenNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoCo1LenNumEdit
         '
         resources.ApplyResources(Me.GeoCo1LenNumEdit, "GeoCo1LenNumEdit")
         Me.GeoCo1LenNumEdit.Name = "GeoCo1LenNumEdit"
         Me.GeoCo1LenNumEdit.Value = 1.0R
-        Me.GeoCo1LenNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo1LenNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoCo1WidthNumEdit
         '
         resources.ApplyResources(Me.GeoCo1WidthNumEdit, "GeoCo1WidthNumEdit")
         Me.GeoCo1WidthNumEdit.Name = "GeoCo1WidthNumEdit"
         Me.GeoCo1WidthNumEdit.Value = 1.0R
-        Me.GeoCo1WidthNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo1WidthNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoCo2WidthNumEdit
         '
         resources.ApplyResources(Me.GeoCo2WidthNumEdit, "GeoCo2WidthNumEdit")
         Me.GeoCo2WidthNumEdit.Name = "GeoCo2WidthNumEdit"
         Me.GeoCo2WidthNumEdit.Value = 1.0R
-        Me.GeoCo2WidthNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo2WidthNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'gpBx_UnitJointLengthMode
         '
@@ -471,14 +471,14 @@ Partial Class frmInput
         resources.ApplyResources(Me.GeoCom2HightNumEdit, "GeoCom2HightNumEdit")
         Me.GeoCom2HightNumEdit.Name = "GeoCom2HightNumEdit"
         Me.GeoCom2HightNumEdit.Value = 1.0R
-        Me.GeoCom2HightNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCom2HightNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoCo1HightNumEdit
         '
         resources.ApplyResources(Me.GeoCo1HightNumEdit, "GeoCo1HightNumEdit")
         Me.GeoCo1HightNumEdit.Name = "GeoCo1HightNumEdit"
         Me.GeoCo1HightNumEdit.Value = 1.0R
-        Me.GeoCo1HightNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo1HightNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoUnitJointWidthComboBox
         '
@@ -567,28 +567,28 @@ Partial Class frmInput
         resources.ApplyResources(Me.GeoCo2CoCoNumEdit, "GeoCo2CoCoNumEdit")
         Me.GeoCo2CoCoNumEdit.Name = "GeoCo2CoCoNumEdit"
         Me.GeoCo2CoCoNumEdit.Value = 1.0R
-        Me.GeoCo2CoCoNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo2CoCoNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoCo2CoCoUpNumEdit
         '
         resources.ApplyResources(Me.GeoCo2CoCoUpNumEdit, "GeoCo2CoCoUpNumEdit")
         Me.GeoCo2CoCoUpNumEdit.Name = "GeoCo2CoCoUpNumEdit"
         Me.GeoCo2CoCoUpNumEdit.Value = 1.0R
-        Me.GeoCo2CoCoUpNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo2CoCoUpNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoUniLenNumEdit
         '
         resources.ApplyResources(Me.GeoUniLenNumEdit, "GeoUniLenNumEdit")
         Me.GeoUniLenNumEdit.Name = "GeoUniLenNumEdit"
         Me.GeoUniLenNumEdit.Value = 1.0R
-        Me.GeoUniLenNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoUniLenNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoCo2CoCoDownNumEdit
         '
         resources.ApplyResources(Me.GeoCo2CoCoDownNumEdit, "GeoCo2CoCoDownNumEdit")
         Me.GeoCo2CoCoDownNumEdit.Name = "GeoCo2CoCoDownNumEdit"
         Me.GeoCo2CoCoDownNumEdit.Value = 1.0R
-        Me.GeoCo2CoCoDownNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo2CoCoDownNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoUniFireResLabel
         '
@@ -600,14 +600,14 @@ Partial Class frmInput
         resources.ApplyResources(Me.GeoUniDisXNumEdit, "GeoUniDisXNumEdit")
         Me.GeoUniDisXNumEdit.Name = "GeoUniDisXNumEdit"
         Me.GeoUniDisXNumEdit.Value = 1.0R
-        Me.GeoUniDisXNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoUniDisXNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoUniDisYNumEdit
         '
         resources.ApplyResources(Me.GeoUniDisYNumEdit, "GeoUniDisYNumEdit")
         Me.GeoUniDisYNumEdit.Name = "GeoUniDisYNumEdit"
         Me.GeoUniDisYNumEdit.Value = 1.0R
-        Me.GeoUniDisYNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoUniDisYNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoUnitJointLabel
         '
@@ -637,14 +637,14 @@ Partial Class frmInput
         resources.ApplyResources(Me.GeoCo1CoCoUpNumEdit, "GeoCo1CoCoUpNumEdit")
         Me.GeoCo1CoCoUpNumEdit.Name = "GeoCo1CoCoUpNumEdit"
         Me.GeoCo1CoCoUpNumEdit.Value = 1.0R
-        Me.GeoCo1CoCoUpNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo1CoCoUpNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoCo1CoCoDownNumEdit
         '
         resources.ApplyResources(Me.GeoCo1CoCoDownNumEdit, "GeoCo1CoCoDownNumEdit")
         Me.GeoCo1CoCoDownNumEdit.Name = "GeoCo1CoCoDownNumEdit"
         Me.GeoCo1CoCoDownNumEdit.Value = 1.0R
-        Me.GeoCo1CoCoDownNumEdit.ValueType = SellaVia.Windows.NumEditNL.EditType.DoubleType
+        Me.GeoCo1CoCoDownNumEdit.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'GeoCom1LenLabel
         '

@@ -1,6 +1,6 @@
-Imports SellaVia.Graphic.Gui
-Imports SellaVia.Data
-Imports SellaVia.HelpFunction
+Imports HDFrame.Graphic.Gui
+Imports HDFrame.Data
+Imports HDFrame.HelpFunction
 Imports CRET.Graphic
 ''' <summary>
 ''' This is the main window. The project, component and input forms share the left InputPanel, and
@@ -50,7 +50,7 @@ Public Class frmInputMain
         Return
     End Sub
 
-    ''' <summary>Neuen Typ '<see cref="T:SellaVia.Data.StructureElement"/>' gewählt</summary>
+    ''' <summary>Neuen Typ '<see cref="T:HDFrame.Data.StructureElement"/>' gewählt</summary>
     ''' <param name="sender">Das auslösende Objekt</param>
     ''' <param name="e">Die  '<see cref="T:System.EventArgs"/>'</param>
     Private Sub AppData_SelectedElementTypeChanged(ByVal sender As Object,

@@ -28,7 +28,7 @@ Partial Class frmMain
         Me.DesinCodeToolStripStatus = New System.Windows.Forms.ToolStripStatusLabel()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
         Me.ProjectManagementPanel = New System.Windows.Forms.Panel()
-        Me.ProjectManagementCloseLabel = New SellaVia.Windows.CloseLabel(Me.components)
+        Me.ProjectManagementCloseLabel = New HDFrame.Windows.CloseLabel(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -496,7 +496,7 @@ Partial Class frmMain
     Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents ProjectManagementPanel As System.Windows.Forms.Panel
-    Friend WithEvents ProjectManagementCloseLabel As SellaVia.Windows.CloseLabel
+    Friend WithEvents ProjectManagementCloseLabel As HDFrame.Windows.CloseLabel
     Friend WithEvents ProjectTreeViewImageList As System.Windows.Forms.ImageList
     Friend WithEvents ProjectToolBarImageList As System.Windows.Forms.ImageList
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

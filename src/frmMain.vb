@@ -1,22 +1,22 @@
-Imports SellaVia
-Imports SellaVia.Common
-Imports SellaVia.Data
+Imports HDFrame
+Imports HDFrame.Common
+Imports HDFrame.Data
 Imports CRET.Common
 Imports CRET.Project
 
 ''' <summary>
-''' Main window of the application. As ILoadSave it is called back by SellaVia.LoadSave for file
+''' Main window of the application. As ILoadSave it is called back by HDFrame.LoadSave for file
 ''' loading, saving and change checks. As IView it gets model property changes once it is attached
 ''' to the view controller.
 ''' </summary>
 Public Class frmMain
-    Implements SellaVia.ILoadSave, SellaVia.Common.IView
+    Implements HDFrame.ILoadSave, HDFrame.Common.IView
 
     'Stores the main data of the application (project data).
     Private WithEvents AppData As CRETData = project.CRETData.GetInstance
     Private m_ProjectExplorer As New frmProjectExplorer
     Private m_MainInput As frmInputMain
-    Private AppLoadSave As SellaVia.LoadSave
+    Private AppLoadSave As HDFrame.LoadSave
 
     ''' <summary>
     ''' Plug-ins in the order of the "PlugIns" config section. Menu items find their entry by this
@@ -64,7 +64,7 @@ Public Class frmMain
         LoadSettings()
 
         'Loading and storing Files
-        AppLoadSave = New SellaVia.LoadSave(Me, FileToolStripMenuItem, PrintToolStripMenuItem)
+        AppLoadSave = New HDFrame.LoadSave(Me, FileToolStripMenuItem, PrintToolStripMenuItem)
         AppLoadSave.Filter = "CRET (*.cre)|*.cre"
 
         'Restore previous window state
@@ -274,7 +274,7 @@ Public Class frmMain
         SplitContainer1.SplitterDistance = CInt(Setting.GetValue("MainForm", "Splitter_V", SplitContainer1.SplitterDistance))
         Dim strCode As String = String.Empty
         ' With no stored design code, an empty string is passed on.
-        mDesignCode.SetCodeAsString((CType(SellaVia.Setting.GetValue("MainForm", "DesignCode", strCode), String)))
+        mDesignCode.SetCodeAsString((CType(HDFrame.Setting.GetValue("MainForm", "DesignCode", strCode), String)))
     End Sub
 
     Private Sub SaveSettings()
@@ -297,7 +297,7 @@ Public Class frmMain
         Setting.SetValue("MainForm", "DesignCode", mDesignCode.Code.ContryID)
         DesinCodeToolStripStatus.Text = mDesignCode.Code.ToString
 
-        SellaVia.Setting.Save()
+        HDFrame.Setting.Save()
     End Sub
 
     Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click
@@ -431,7 +431,7 @@ Public Class frmMain
     ''' Any model property change drops the results: print and preview stay disabled until the next
     ''' IsCalculated.
     ''' </summary>
-    Public Sub ModelPropertyChanged(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Implements SellaVia.Common.IView.ModelPropertyChanged
+    Public Sub ModelPropertyChanged(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Implements HDFrame.Common.IView.ModelPropertyChanged
         Select Case e.PropertyName
             Case "GeneralStatements.DesignCode"
                 DesignCodeChanged()
@@ -502,7 +502,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub AppData_AddNewElement(ByVal sender As System.Object, ByVal e As SellaVia.Data.AddNewStructureElementEventArgs) Handles AppData.AddNewElement
+    Private Sub AppData_AddNewElement(ByVal sender As System.Object, ByVal e As HDFrame.Data.AddNewStructureElementEventArgs) Handles AppData.AddNewElement
 
     End Sub
 
@@ -556,7 +556,7 @@ Public Class frmMain
     End Sub
 
     Private Sub ContactsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContactsToolStripMenuItem.Click
-        SellaVia.Contact.DalnonoContact.Show()
+        HDFrame.Contact.DalnonoContact.Show()
 
     End Sub
 
@@ -564,7 +564,7 @@ Public Class frmMain
 
         ' The running entry assembly version is handed to the update dialog.
         Dim curVersion As System.Version = System.Reflection.Assembly.GetEntryAssembly().GetName().Version
-        Dim f As New SellaVia.Update.WpfDialog.UpdateWindow
+        Dim f As New HDFrame.Update.WpfDialog.UpdateWindow
         f.ShowDialog(curVersion)
 
     End Sub

@@ -160,7 +160,7 @@ Partial Class frmOptions
         Me.nEd_EdgeDist.MaximumSize = New System.Drawing.Size(60, 20)
         Me.nEd_EdgeDist.Name = "nEd_EdgeDist"
         Me.nEd_EdgeDist.Value = 1.0R
-        Me.nEd_EdgeDist.ValueType = HDFrame.Windows.NumEditNL.EditType.Linear
+        Me.nEd_EdgeDist.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'nEd_InterDist
         '
@@ -168,7 +168,7 @@ Partial Class frmOptions
         Me.nEd_InterDist.MaximumSize = New System.Drawing.Size(60, 20)
         Me.nEd_InterDist.Name = "nEd_InterDist"
         Me.nEd_InterDist.Value = 1.0R
-        Me.nEd_InterDist.ValueType = HDFrame.Windows.NumEditNL.EditType.Linear
+        Me.nEd_InterDist.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'nEd_thornCount
         '
@@ -176,7 +176,7 @@ Partial Class frmOptions
         Me.nEd_thornCount.MaximumSize = New System.Drawing.Size(60, 20)
         Me.nEd_thornCount.Name = "nEd_thornCount"
         Me.nEd_thornCount.Value = 1.0R
-        Me.nEd_thornCount.ValueType = HDFrame.Windows.NumEditNL.EditType.Integer
+        Me.nEd_thornCount.ValueType = HDFrame.Windows.NumEditNL.EditType.IntegerType
         '
         'rBtn_automatic
         '
@@ -236,7 +236,7 @@ Partial Class frmOptions
         Me.nEd_rightV.MaximumSize = New System.Drawing.Size(60, 20)
         Me.nEd_rightV.Name = "nEd_rightV"
         Me.nEd_rightV.Value = 1.0R
-        Me.nEd_rightV.ValueType = HDFrame.Windows.NumEditNL.EditType.Linear
+        Me.nEd_rightV.ValueType = HDFrame.Windows.NumEditNL.EditType.DoubleType
         '
         'nEd_leftV
         '
@@ -244,7 +244,7 @@ Partial Class frmOptions
         Me.nEd_leftV.MaximumSize = New System.Drawing.Size(60, 20)
         Me.nEd_leftV.Name = "nEd_leftV"
         Me.nEd_leftV.Value = 1.0R
-        Me.nEd_leftV.ValueType = HDFrame.Windows.NumEditNL.EditType.Integer
+        Me.nEd_leftV.ValueType = HDFrame.Windows.NumEditNL.EditType.IntegerType
         '
         'cbx_ThornType
         '

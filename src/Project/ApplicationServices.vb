@@ -1,0 +1,49 @@
+Namespace Project
+
+    ''' <summary>
+    ''' The program's service registry: every service is registered under the type its callers ask for.
+    ''' </summary>
+    Public Class ApplicationServices
+        Implements IServiceProvider
+
+#Region "Fields"
+        Private Shared _Instance As ApplicationServices
+        Private ReadOnly _Services As New Dictionary(Of Type, Object)
+#End Region
+
+#Region "Constructor"
+        ''' <summary>
+        ''' Registers the program's services once, on the first request.
+        ''' </summary>
+        Private Sub New()
+        End Sub
+#End Region
+
+#Region "Public"
+        ''' <summary>The single registry; built with all services on first use.</summary>
+        Public Shared ReadOnly Property GetInstance() As ApplicationServices
+            Get
+                If _Instance Is Nothing Then
+                    _Instance = New ApplicationServices
+                    _Instance.RegisterServices()
+                End If
+                Return _Instance
+            End Get
+        End Property
+
+        ''' <summary>The service registered under the given type, or Nothing.</summary>
+        Public Function GetService(ByVal serviceType As Type) As Object Implements IServiceProvider.GetService
+            Dim service As Object = Nothing
+            _Services.TryGetValue(serviceType, service)
+            Return service
+        End Function
+#End Region
+
+#Region "Private"
+        Private Sub RegisterServices()
+        End Sub
+#End Region
+
+    End Class
+
+End Namespace
