@@ -114,8 +114,9 @@ Namespace Data
             _Changed = True
         End Sub
 
-        ''' <summary>Starts an empty project.</summary>
+        ''' <summary>Starts an empty project; the active form writes its edits back into the old one first.</summary>
         Public Overridable Sub Clear()
+            SelectedElement = Nothing
             _Project = New StructureProject
             _Changed = False
             SelectedElement = _Project
