@@ -41,6 +41,13 @@ Namespace Project
 
 #Region "Private"
         Private Sub RegisterServices()
+            Dim position As New CRETPosition
+            position.Position = "1"
+            Dim viewController As New ViewController(position)
+            _Services.Add(GetType(HDFrame.Common.IViewController), viewController)
+            _Services.Add(GetType(HDFrame.Common.IDesignCodeService), New DesignCodeService)
+            _Services.Add(GetType(HDFrame.Common.IMeasureUnitService), New AppMeasureUnit)
+            _Services.Add(GetType(CRET.Interfaces.IMainOptions), New MainOptions)
         End Sub
 #End Region
 
