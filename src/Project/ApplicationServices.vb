@@ -45,9 +45,13 @@ Namespace Project
             position.Position = "1"
             Dim viewController As New ViewController(position)
             _Services.Add(GetType(HDFrame.Common.IViewController), viewController)
-            _Services.Add(GetType(HDFrame.Common.IDesignCodeService), New DesignCodeService)
+            Dim codes As New DesignCodeService
+            _Services.Add(GetType(HDFrame.Common.IDesignCodeService), codes)
             _Services.Add(GetType(HDFrame.Common.IMeasureUnitService), New AppMeasureUnit)
             _Services.Add(GetType(CRET.Interfaces.IMainOptions), New MainOptions)
+            ' The guard checks a change before the calculation reports it as Cleared.
+            _Services.Add(GetType(CRET.Interfaces.IGuardService), New GuardService(viewController, codes))
+            _Services.Add(GetType(CRET.Interfaces.ICalculation), New Calculation(viewController, codes))
         End Sub
 #End Region
 

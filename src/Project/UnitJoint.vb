@@ -277,6 +277,8 @@ Namespace Project
         Private _Designation As String = ""
         Private _PlaceXDirection As New LinearValue
         Private _PlaceYDirection As New LinearValue
+        Private _Force As Double
+        Private _LoadDegree As Double
 
         Public Property Designation() As String
             Get
@@ -305,6 +307,26 @@ Namespace Project
             End Set
         End Property
 
+        ''' <summary>The force of a result dowel, in kN.</summary>
+        Public Property Force() As Double
+            Get
+                Return _Force
+            End Get
+            Friend Set(ByVal value As Double)
+                _Force = value
+            End Set
+        End Property
+
+        ''' <summary>Force / resistance of a result dowel; below 1 the dowel carries its force.</summary>
+        Public Property LoadDegree() As Double
+            Get
+                Return _LoadDegree
+            End Get
+            Friend Set(ByVal value As Double)
+                _LoadDegree = value
+            End Set
+        End Property
+
         Public Function CompareTo(ByVal other As ThrustThorn) As Integer Implements IComparable(Of ThrustThorn).CompareTo
             Return PlaceXDirection(Linear.mm).CompareTo(other.PlaceXDirection(Linear.mm))
         End Function
@@ -314,6 +336,28 @@ Namespace Project
     <Serializable()> _
     Public Class ThrustThornList
         Inherits ModelList(Of ThrustThorn)
+
+        ''' <summary>
+        ''' Adds a result dowel from a calculated one. Its load degree uses the resistance of the
+        ''' calculation (joint width in whole cm, imperfection), so it is the calculation's.
+        ''' </summary>
+        Public Overloads Sub Add(ByVal item As CalculationItem, ByVal strength As Integer, ByVal imperfection As Boolean)
+            Dim thorn As New ThrustThorn
+            thorn.Designation = item.th_name
+            thorn.PlaceXDirection(Linear.mm) = item.th_pl_X_dir
+            thorn.PlaceYDirection(Linear.mm) = item.th_pl_Y_dir
+            thorn.Force = item.force
+            thorn.LoadDegree = item.force / Calculation.ThornResistance(item.th_name, strength, item.ConcreteStrength, imperfection)
+            Add(thorn)
+        End Sub
+
+        ''' <summary>The largest load degree of the dowels (0 without dowels).</summary>
+        Public ReadOnly Property maxLoadDegree() As Double
+            Get
+                If Count = 0 Then Return 0
+                Return List.Max(Function(t) t.LoadDegree)
+            End Get
+        End Property
     End Class
 
 End Namespace
