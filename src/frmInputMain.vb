@@ -2,6 +2,7 @@ Imports HDFrame.Graphic.Gui
 Imports HDFrame.Data
 Imports HDFrame.HelpFunction
 Imports CRET.Graphic
+Imports CRET.Project
 ''' <summary>
 ''' This is the main window. The project, component and input forms share the left InputPanel, and
 ''' the graphics form fills GraphicPanel.
