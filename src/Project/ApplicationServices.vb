@@ -41,6 +41,7 @@ Namespace Project
 
 #Region "Private"
         Private Sub RegisterServices()
+            _Services.Add(GetType(Interfaces.IHiddenplusService), New HiddenplusService)
         End Sub
 #End Region
 
