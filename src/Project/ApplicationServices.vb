@@ -52,6 +52,7 @@ Namespace Project
             ' The guard checks a change before the calculation reports it as Cleared.
             _Services.Add(GetType(CRET.Interfaces.IGuardService), New GuardService(viewController, codes))
             _Services.Add(GetType(CRET.Interfaces.ICalculation), New Calculation(viewController, codes))
+            _Services.Add(GetType(Interfaces.IHiddenplusService), New HiddenplusService)
         End Sub
 #End Region
 
