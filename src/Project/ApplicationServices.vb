@@ -41,6 +41,7 @@ Namespace Project
 
 #Region "Private"
         Private Sub RegisterServices()
+            _Services.Add(GetType(HDFrame.Common.ITraceSwitch), New CRET.Common.CRETTraceSwitch)
         End Sub
 #End Region
 

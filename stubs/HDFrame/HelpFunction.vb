@@ -15,4 +15,11 @@ Public Class HelpFunction
         container.Controls.Add(form)
     End Sub
 
+    ''' <summary>
+    ''' The enum member of the given name, case ignored. An unknown name throws an ArgumentException.
+    ''' </summary>
+    Public Shared Function ParseEnum(Of T As Structure)(ByVal value As String) As T
+        Return CType([Enum].Parse(GetType(T), value, True), T)
+    End Function
+
 End Class
