@@ -53,6 +53,7 @@ Namespace Project
             _Services.Add(GetType(CRET.Interfaces.IGuardService), New GuardService(viewController, codes))
             _Services.Add(GetType(CRET.Interfaces.ICalculation), New Calculation(viewController, codes))
             _Services.Add(GetType(Interfaces.IHiddenplusService), New HiddenplusService)
+            _Services.Add(GetType(HDFrame.Common.ITraceSwitch), New CRET.Common.CRETTraceSwitch)
         End Sub
 #End Region
 
