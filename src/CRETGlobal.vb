@@ -16,6 +16,6 @@ Public Class CRETGlobal
     End Function
 
     Public Shared Function ProductName() As String
-        Return My.Resources.HSDCRETVersion & Version
+        Return String.Format(My.Resources.HSDCRETVersion, Version)
     End Function
 End Class

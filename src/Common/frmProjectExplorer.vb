@@ -79,10 +79,11 @@ Namespace Common
 #End Region
 
 #Region "Public"
-        ''' <summary>Shows the project of the given data container and selects through it.</summary>
+        ''' <summary>Shows the explorer with the project of the given data container and selects through it.</summary>
         Public Sub Display(ByVal data As StructureData)
             _Data = data
             Refresh()
+            Show()
         End Sub
 
         ''' <summary>Builds the tree again from the data, then repaints.</summary>

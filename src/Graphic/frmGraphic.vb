@@ -16,7 +16,7 @@ Namespace Graphic
 #Region "Fields"
         Private _ViewContr As IViewController
         Private WithEvents _Calculation As Interfaces.ICalculation
-        Private Const Margin As Integer = 30
+        Private Const DrawMargin As Integer = 30
 #End Region
 
 #Region "Constructor"
@@ -63,10 +63,10 @@ Namespace Graphic
             Dim spanX As Double = Math.Max(Math.Max(len1, len2), jx + jl)
             Dim spanY As Double = w1 + jw + w2 + loadHeight
             If spanX <= 0 OrElse spanY <= 0 Then Return
-            Dim scale As Single = CSng(Math.Min((ClientSize.Width - 2 * Margin) / spanX, (ClientSize.Height - 2 * Margin) / spanY))
+            Dim scale As Single = CSng(Math.Min((ClientSize.Width - 2 * DrawMargin) / spanX, (ClientSize.Height - 2 * DrawMargin) / spanY))
             If scale <= 0 Then Return
             ' Screen position of a model point (y upwards).
-            Dim toScreen = Function(x As Double, y As Double) New PointF(Margin + CSng(x) * scale, ClientSize.Height - Margin - CSng(y + w1) * scale)
+            Dim toScreen = Function(x As Double, y As Double) New PointF(DrawMargin + CSng(x) * scale, ClientSize.Height - DrawMargin - CSng(y + w1) * scale)
 
             Using comp1 As New SolidBrush(Color.YellowGreen), comp2 As New SolidBrush(Color.SteelBlue), pen As New Pen(Color.Black)
                 FillRect(g, comp1, pen, toScreen(0, 0), toScreen(len1, -w1))
