@@ -51,7 +51,11 @@ Namespace Project
             _Services.Add(GetType(CRET.Interfaces.IMainOptions), New MainOptions)
             ' The guard checks a change before the calculation reports it as Cleared.
             _Services.Add(GetType(CRET.Interfaces.IGuardService), New GuardService(viewController, codes))
-            _Services.Add(GetType(CRET.Interfaces.ICalculation), New Calculation(viewController, codes))
+            Dim calculation As New Calculation(viewController, codes)
+            _Services.Add(GetType(CRET.Interfaces.ICalculation), calculation)
+            Dim printing As New Printing(viewController, calculation, codes)
+            _Services.Add(GetType(CRET.Interfaces.IPrinting), printing)
+            _Services.Add(GetType(CRET.Interfaces.IPartsListManager), printing)
         End Sub
 #End Region
 
