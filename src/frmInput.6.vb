@@ -148,6 +148,9 @@ Partial Public Class frmInput
     End Sub
 
     Private Sub LoadLinDataGridView_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles LoadLinDataGridView.CellEndEdit
+        ' Mono raises CellValidated before it commits the typed text, so the cell is taken again
+        ' here; where the commit comes first this writes the same values once more.
+        LoadLinDataGridView_CellValidated(sender, e)
         ' The flag is cleared here so that later validations without an edit do not write to the
         ' load.
         _LineLoadBeginEdit = False
@@ -213,6 +216,8 @@ Partial Public Class frmInput
     End Sub
 
     Private Sub LoadPointDataGridView_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles LoadPointDataGridView.CellEndEdit
+        ' As for line loads: the cell again, after Mono's late commit.
+        LoadPointDataGridView_CellValidated(sender, e)
         _PointLoadBeginEdit = False
     End Sub
 

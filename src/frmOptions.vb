@@ -276,6 +276,8 @@ Public Class frmOptions
     Private Sub dgv_ThornManu_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_ThornManu.CellEndEdit
         ' The list is sorted and the table rebuilt, so an edited dowel can move to another row and
         ' its number can change.
+        ' The cell is taken again first, as Mono commits the typed text only after CellValidated.
+        dgv_ThornManu_CellValidated(sender, e)
         _TrustThornBeginEdit = False
         'Sort List
         _locPos.Geometry.BounderyConditions.ThrustThornList.List.Sort()

@@ -60,17 +60,19 @@ Namespace Graphic
             Dim jw As Double = joint.Width(Linear.mm), jx As Double = joint.JointDisalignmentX(Linear.mm)
             Dim jl As Double = joint.Length(Linear.mm)
             Dim loadHeight As Double = Math.Max(w2, 1) * 0.6
-            Dim spanX As Double = Math.Max(Math.Max(len1, len2), jx + jl)
+            ' Component 2 starts at the offset X, which may lie left of component 1.
+            Dim x0 As Double = Math.Min(0, jx)
+            Dim spanX As Double = Math.Max(len1, jx + len2) - x0
             Dim spanY As Double = w1 + jw + w2 + loadHeight
             If spanX <= 0 OrElse spanY <= 0 Then Return
             Dim scale As Single = CSng(Math.Min((ClientSize.Width - 2 * Margin) / spanX, (ClientSize.Height - 2 * Margin) / spanY))
             If scale <= 0 Then Return
             ' Screen position of a model point (y upwards).
-            Dim toScreen = Function(x As Double, y As Double) New PointF(Margin + CSng(x) * scale, ClientSize.Height - Margin - CSng(y + w1) * scale)
+            Dim toScreen = Function(x As Double, y As Double) New PointF(Margin + CSng(x - x0) * scale, ClientSize.Height - Margin - CSng(y + w1) * scale)
 
             Using comp1 As New SolidBrush(Color.YellowGreen), comp2 As New SolidBrush(Color.SteelBlue), pen As New Pen(Color.Black)
                 FillRect(g, comp1, pen, toScreen(0, 0), toScreen(len1, -w1))
-                FillRect(g, comp2, pen, toScreen(0, jw + w2), toScreen(len2, jw))
+                FillRect(g, comp2, pen, toScreen(jx, jw + w2), toScreen(jx + len2, jw))
                 Using jointPen As New Pen(Color.DimGray) With {.DashStyle = Drawing2D.DashStyle.Dash}
                     g.DrawRectangle(jointPen, toScreen(jx, jw).X, toScreen(jx, jw).Y, CSng(jl) * scale, Math.Max(CSng(jw) * scale, 1))
                 End Using
