@@ -16,17 +16,17 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Runs the action and answers the message box it opens with OK; returns the box's text,
-    ''' or Nothing when none opened.
+    ''' Runs the action and answers every message box it opens with the given answer (OK by default);
+    ''' returns the last box's text, or Nothing when none opened.
     ''' </summary>
-    Public Function MessageOf(ByVal action As Action) As String
+    Public Function MessageOf(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As String
         Dim text As String = Nothing
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each open As Form In Application.OpenForms
                                        If open.GetType.FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                                            text = CStr(open.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(open))
-                                           open.DialogResult = DialogResult.OK
+                                           open.DialogResult = answer
                                            open.Close()
                                            Return
                                        End If
