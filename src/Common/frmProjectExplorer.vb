@@ -83,7 +83,11 @@ Namespace Common
         Public Sub Display(ByVal data As StructureData)
             _Data = data
             Refresh()
+            ' Showing focuses the tree, which selects its first node; that is not a selection of the data.
+            _Building = True
             Show()
+            _Tree.SelectedNode = NodeOf(_Data.SelectedElement)
+            _Building = False
         End Sub
 
         ''' <summary>Builds the tree again from the data, then repaints.</summary>

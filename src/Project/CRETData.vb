@@ -47,6 +47,8 @@ Namespace Project
 
         ''' <summary>Reads a project written by Save and selects its first position, or the project if it has none.</summary>
         Public Sub Load(ByVal fileName As String)
+            ' The active form writes its edits back into the old project before it is replaced.
+            SelectedElement = Nothing
             Using stream As IO.FileStream = IO.File.OpenRead(fileName)
                 Dim formatter As New BinaryFormatter
                 Project = CType(formatter.Deserialize(stream), StructureProject)
