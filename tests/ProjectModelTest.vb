@@ -188,6 +188,11 @@ Public Class ProjectModelTest
         Assert.Equal("geändert", comp.Positions(1).Comment)
         Assert.NotSame(changed, comp.Positions(1))
         Assert.True(data.Changed)
+        ' With nothing selected, as at the start, a received position goes into a new component.
+        data.Clear()
+        data.SelectedElement = Nothing
+        data.AddElement(changed)
+        Assert.Equal("geändert", data.Project.Components.Single.Positions.Single.Comment)
     End Sub
 
 End Class

@@ -90,14 +90,21 @@ Namespace Data
         End Function
 
         ''' <summary>
-        ''' Adds a component to the project, or a copy of a position to the current component.
+        ''' Adds a component to the project, or a copy of a position to the current component (a new one
+        ''' when none is selected).
         ''' </summary>
         Public Sub AddElement(ByVal element As StructureElement)
             If TypeOf element Is StructureComponent Then
                 _Project.Components.Add(DirectCast(element, StructureComponent))
             Else
                 element = DirectCast(element, StructurePosition).Clone
-                CurrentComponent.Positions.Add(DirectCast(element, StructurePosition))
+                Dim comp As StructureComponent = CurrentComponent
+                If comp Is Nothing Then
+                    ' Nothing selected, as at the start: the position goes into a new component.
+                    comp = New StructureComponent
+                    _Project.Components.Add(comp)
+                End If
+                comp.Positions.Add(DirectCast(element, StructurePosition))
             End If
             _Changed = True
             RaiseEvent AddNewElement(Me, New AddNewStructureElementEventArgs(element))
