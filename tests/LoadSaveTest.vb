@@ -22,23 +22,6 @@ Public Class LoadSaveTest
         End Function
     End Class
 
-    ''' <summary>Answers the next modal window (the question, then a file dialog) from a timer.</summary>
-    Private Shared Sub Answer(ParamArray results() As DialogResult)
-        Dim queue As New Queue(Of DialogResult)(results)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each form As Form In Application.OpenForms
-                                       If form.Modal Then
-                                           form.DialogResult = queue.Dequeue
-                                           form.Close()
-                                           If queue.Count = 0 Then timer.Dispose()
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-    End Sub
-
     <Fact>
     Public Sub TheSaveQuestionSavesOnYesGoesOnOnNoAndStopsOnCancel()
         Dim owner As New ChangedOwner
