@@ -11,7 +11,7 @@ Public Class XML
     ''' has no such attribute.
     ''' </summary>
     Public Shared Function GetAttributes(Of T)(ByVal node As XmlNode, ByVal name As String, ByVal defaultValue As T) As T
-        Dim attribute As XmlAttribute = node.Attributes?.Item(name)
+        Dim attribute As XmlAttribute = node.Attributes?.ItemOf(name)
         If attribute Is Nothing Then Return defaultValue
         Return CType(Convert.ChangeType(attribute.Value, GetType(T)), T)
     End Function
