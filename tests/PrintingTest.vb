@@ -15,6 +15,14 @@ Public Class PrintingTest
         Return controller.GetPreviewPageInfo
     End Function
 
+    ''' <summary>The lines of the results report, their cells joined by "|".</summary>
+    Private Shared Function Lines(ByVal printing As Printing) As String()
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim report As Object = GetType(Printing).GetMethod("ResultsReport", flags).Invoke(printing, Nothing)
+        Dim all As Collections.IEnumerable = CType(report.GetType.GetField("_Lines", flags).GetValue(report), Collections.IEnumerable)
+        Return all.Cast(Of Object).Select(Function(line) String.Join("|", CType(line.GetType.GetField("Cells").GetValue(line), String()))).ToArray
+    End Function
+
     <Fact>
     Public Sub TheResultsReportRunsOnOverPagesAndSaysWhenThereAreNoResults()
         Dim pos As New CRETPosition
@@ -42,6 +50,16 @@ Public Class PrintingTest
         calc.start()
         Assert.Equal(100, calc.ResultList(0).CalcList.Count)
         Assert.Equal(3, Pages(printing, "Results").Length)
+        ' Kinds, fire resistance and optimisation read as the input's lists show them.
+        pos.Geometry.Component1.ConstrUnitKind = UnitKind.LBZ
+        pos.Geometry.UnitJoint.FireResistance = UnitJoint.FireResistanceType.F120
+        Assert.Contains("Art|Träger|Platte", Lines(printing))
+        Assert.Contains("Feuerwiderstand|Betonquerschnitt", Lines(printing))
+        Assert.Contains("Optimierung|Optimierung Tragbolzen", Lines(printing))
+        pos.Geometry.Component2.ConstrUnitKind = UnitKind.NotDefined
+        pos.GeneralStatements.OptimationMode = GeneralStatements.OptimationType.Minimum_Area
+        Assert.Contains("Art|Träger|nicht festgelegt", Lines(printing))
+        Assert.Contains("Optimierung|Minimale Stahlfläche", Lines(printing))
     End Sub
 
     <Fact>

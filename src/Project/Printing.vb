@@ -18,9 +18,7 @@ Namespace Project
         Implements IPrinting, IPartsListManager
 
 #Region "Fields"
-        Private Shared ReadOnly KindTexts() As String = {"Decke", "Auflager", "Balken, Seite", "Balken, Stirnseite", "Wand, Seite", "Wand, Stirnseite"}
         Private Shared ReadOnly ModeTexts() As String = {"vorgegeben", "vom Benutzer gesetzte Bolzen", "vom Randabstand aus"}
-        Private Shared ReadOnly OptimationTexts() As String = {"höchste Auslastung", "meiste Bolzen", "Reihenfolge der Norm", "kleinste Stahlfläche"}
         Private Shared ReadOnly PartListHeader() As String = {"Bauteil", "Position", "Bolzen", "Stückzahl", "je Position", "gesamt"}
         Private _ViewController As IViewController
         Private _Calculation As ICalculation
@@ -166,7 +164,7 @@ Namespace Project
             report.Pair("Fugenlänge", N(joint.Length(Linear.mm)) & " mm (" & If(pos.GeneralStatements.UnitJointCalcMode = GeneralStatements.UnitJointCalcType.AutomaticCalc, "aus der Überdeckung", "eingegeben") & ")")
             report.Pair("Fugenbreite", N(joint.Width(Linear.mm)) & " mm")
             report.Pair("Versatz Bauteil 2", "x = " & N(joint.JointDisalignmentX(Linear.mm)) & " mm, y = " & N(joint.JointDisalignmentY(Linear.mm)) & " mm")
-            report.Pair("Feuerwiderstand", If(joint.FireResistance = UnitJoint.FireResistanceType.F120, "F120", "keiner"))
+            report.Pair("Feuerwiderstand", Description(joint.FireResistance))
 
             report.Heading("Lasten auf Bauteil 2")
             If pos.Loads.LinearLoadList.Count + pos.Loads.IndividualLoadList.Count = 0 Then report.Pair("keine Lasten", "")
@@ -189,7 +187,7 @@ Namespace Project
             report.Pair("Randabstand", If(bc.EdgeDistanceChecked, N(bc.EdgeDistance(Linear.mm)) & " mm", "keiner"))
             report.Pair("Mindestabstand", bc.DistanceFactor & " × Bolzendurchmesser")
             report.Pair("Anordnung", ModeTexts(pos.GeneralStatements.CalculatinMode))
-            report.Pair("Optimierung", OptimationTexts(pos.GeneralStatements.OptimationMode))
+            report.Pair("Optimierung", Description(pos.GeneralStatements.OptimationMode))
 
             report.Heading("Ergebnisse")
             Dim index As Integer = _Calculation.selectedIndex
@@ -230,7 +228,12 @@ Namespace Project
 
         Private Shared Function Kind(ByVal comp As Component) As String
             If comp.ConstrUnitKind = UnitKind.NotDefined Then Return "nicht festgelegt"
-            Return KindTexts(comp.ConstrUnitKind)
+            Return Description(comp.ConstrUnitKind)
+        End Function
+
+        ''' <summary>The text of an enum value as the input's lists show it: its description is the resource key.</summary>
+        Private Shared Function Description(ByVal value As [Enum]) As String
+            Return My.Resources.ResourceManager.GetString(HDFrame.DescriptionAttribute.GetDescription(value))
         End Function
 
         Private Shared Function N(ByVal value As Double, Optional ByVal format As String = "0.0") As String
