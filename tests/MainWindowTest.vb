@@ -130,6 +130,35 @@ Public Class MainWindowTest
     End Sub
 
     <Fact>
+    Public Sub TextTypedIntoTheProjectAndComponentFormsIsSavedWithoutMovingTheSelection()
+        If Not OwnProcess() Then Return
+        Start()
+        Dim data As CRETData = CRETData.GetInstance
+        Dim file As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Kopf.cre")
+        _Main.EditProjectdataToolStripMenuItem.PerformClick()
+        Find(Of TextBox)(Shown(Of frmProject), "Project_1").Text = "Wohnhaus Linde"
+        Find(Of TextBox)(Shown(Of frmProject), "Designer_1").Text = "Muster"
+        Answer(file)
+        _Main.SaveAsToolStripMenuItem.PerformClick()
+        Assert.False(_Main.DataChanged)
+        _Main.NewToolStripMenuItem.PerformClick()
+        Answer(file)
+        _Main.OpenToolStripMenuItem.PerformClick()
+        Assert.Equal({"Wohnhaus Linde", "Muster"}, {data.Project.BP(0), data.Project.Adr(0)})
+
+        _Buttons(0).PerformClick()
+        _Main.SaveToolStripMenuItem.PerformClick()
+        Find(Of TextBox)(Shown(Of frmComponent), "txtCaption").Text = "Wand Nord"
+        Assert.True(_Main.DataChanged)
+        _Main.SaveToolStripMenuItem.PerformClick()
+        Assert.False(_Main.DataChanged)
+        _Main.NewToolStripMenuItem.PerformClick()
+        Answer(file)
+        _Main.OpenToolStripMenuItem.PerformClick()
+        Assert.Equal("Wand Nord", data.Project.Components(0).Text)
+    End Sub
+
+    <Fact>
     Public Sub NewAndClosingAskWhetherToSaveTheChangesFirst()
         If Not OwnProcess() Then Return
         Start()

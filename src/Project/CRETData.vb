@@ -38,6 +38,8 @@ Namespace Project
 
         ''' <summary>Writes the whole project (header, components, positions with inputs, results and status).</summary>
         Public Sub Save(ByVal fileName As String)
+            ' The active form writes what it shows into the project first.
+            WriteBack()
             Using stream As IO.FileStream = IO.File.Create(fileName)
                 Dim formatter As New BinaryFormatter
                 formatter.Serialize(stream, Project)

@@ -26,9 +26,13 @@ Namespace Data
             End Set
         End Property
 
-        ''' <summary>True when the project was changed since it was loaded, saved or cleared.</summary>
+        ''' <summary>
+        ''' True when the project was changed since it was loaded, saved or cleared; the active form writes
+        ''' its edits back first.
+        ''' </summary>
         Public Property Changed() As Boolean
             Get
+                WriteBack()
                 Return _Changed
             End Get
             Set(ByVal value As Boolean)
@@ -45,9 +49,7 @@ Namespace Data
                 Return _SelectedElement
             End Get
             Set(ByVal value As StructureElement)
-                If _ActiveForm IsNot Nothing AndAlso _SelectedElement IsNot Nothing Then
-                    _ActiveForm.DataSelectedElementChanging(Me, EventArgs.Empty)
-                End If
+                WriteBack()
                 Dim typeChanged As Boolean = _SelectedElement Is Nothing OrElse value Is Nothing OrElse _
                                              _SelectedElement.GetType IsNot value.GetType
                 _SelectedElement = value
@@ -57,6 +59,21 @@ Namespace Data
                 End If
             End Set
         End Property
+
+        ''' <summary>
+        ''' The active form writes its edits back into the selected element; a project header line, designer
+        ''' line, project number or the element's text or comment that differs from before marks the project changed.
+        ''' </summary>
+        Protected Sub WriteBack()
+            If _ActiveForm Is Nothing OrElse _SelectedElement Is Nothing Then Return
+            Dim before As String = Texts()
+            _ActiveForm.DataSelectedElementChanging(Me, EventArgs.Empty)
+            If Texts() <> before Then _Changed = True
+        End Sub
+
+        Private Function Texts() As String
+            Return String.Join(vbLf, _Project.BP(0), _Project.BP(1), _Project.BP(2), _Project.Adr(0), _Project.Adr(1), _Project.PrNr, _SelectedElement.Text, _SelectedElement.Comment)
+        End Function
 
         ''' <summary>
         ''' Makes the given docked form the visible one; the selection's changes go to it from now on.
