@@ -53,13 +53,15 @@ Public Class PrintingTest
         ' Kinds, fire resistance and optimisation read as the input's lists show them.
         pos.Geometry.Component1.ConstrUnitKind = UnitKind.LBZ
         pos.Geometry.UnitJoint.FireResistance = UnitJoint.FireResistanceType.F120
-        Assert.Contains("Art|Träger|Platte", Lines(printing))
-        Assert.Contains("Feuerwiderstand|Betonquerschnitt", Lines(printing))
-        Assert.Contains("Optimierung|Optimierung Tragbolzen", Lines(printing))
+        Dim shown() As String = Lines(printing)
+        Assert.Contains("Art|Träger|Platte", shown)
+        Assert.Contains("Feuerwiderstand|Betonquerschnitt", shown)
+        Assert.Contains("Optimierung|Optimierung Tragbolzen", shown)
         pos.Geometry.Component2.ConstrUnitKind = UnitKind.NotDefined
         pos.GeneralStatements.OptimationMode = GeneralStatements.OptimationType.Minimum_Area
-        Assert.Contains("Art|Träger|nicht festgelegt", Lines(printing))
-        Assert.Contains("Optimierung|Minimale Stahlfläche", Lines(printing))
+        shown = Lines(printing)
+        Assert.Contains("Art|Träger|nicht festgelegt", shown)
+        Assert.Contains("Optimierung|Minimale Stahlfläche", shown)
     End Sub
 
     <Fact>
