@@ -64,6 +64,8 @@ Public Class Program
     Private Shared Sub InitializationFinalised(ByVal sender As Object, ByVal e As EventArgs)
         ' Thread-Safe CallBack Methode des ProgressWindow ausführen
         ' Tức là thực hiện việc gọi hàm CloseProgressWindow một cách an toàn thông qua ProgressWindow.BeginInvoke
+        ' BeginInvoke needs the window's handle, which its own thread may not have made yet.
+        SpinWait.SpinUntil(Function() ProgressWindow.IsHandleCreated)
         ProgressWindow.BeginInvoke(New CloseProgressWindowDelegate(AddressOf CloseProgressWindow))
     End Sub
 

@@ -93,6 +93,7 @@ Public Class frmAbout
         infos = New HDFrame.frmLinkedAssemblies
 
         infos.ShowDialog()
+        infos.Dispose()
 
     End Sub
 

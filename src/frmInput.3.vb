@@ -423,6 +423,7 @@ Public Sub CheckUnitJointMode()
 End Sub
 Public Sub SetComUnitJointModeVisibleMan()
     Dim isVisible As Boolean = True
+    GeoUniLenNumEdit.Enabled = True
 
     ' ST and any kind not listed fall into Case Else. There all three dimensions are shown, and
     ' the unit joint length is shown but cannot be edited.

@@ -419,6 +419,7 @@ Partial Public Class frmInput
         For i As Integer = 1 To 6
             Dim NbIComboBox As ComboBox
             Dim DmComboBox As ComboBox
+            locReinfPos = Nothing
             Select Case i
                 Case 1
                     NbIComboBox = GeoBondReeinfCom1ASX1NbIComboBox1

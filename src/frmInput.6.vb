@@ -180,10 +180,11 @@ Partial Public Class frmInput
     End Sub
 
     Private Sub LoadLinDataGridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles LoadLinDataGridView.EditingControlShowing
-        ' The grid reuses its editing TextBox, so the KeyPress handler is attached only once and
-        ' not on every edit.
-        If _EditControlTextBox Is Nothing AndAlso TypeOf LoadLinDataGridView.EditingControl Is TextBox Then
+        ' Each grid reuses its own editing TextBox: the box last shown is the one typed into, and
+        ' its KeyPress handler is removed before it is attached, so it is attached only once.
+        If TypeOf LoadLinDataGridView.EditingControl Is TextBox Then
             _EditControlTextBox = CType(LoadLinDataGridView.EditingControl, TextBox)
+            RemoveHandler _EditControlTextBox.KeyPress, AddressOf EditControlTextBox_KeyPress
             AddHandler _EditControlTextBox.KeyPress, AddressOf EditControlTextBox_KeyPress
         End If
     End Sub
@@ -248,8 +249,9 @@ Partial Public Class frmInput
     End Sub
 
     Private Sub LoadPointDataGridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles LoadPointDataGridView.EditingControlShowing
-        If _EditControlTextBox Is Nothing AndAlso TypeOf LoadPointDataGridView.EditingControl Is TextBox Then
+        If TypeOf LoadPointDataGridView.EditingControl Is TextBox Then
             _EditControlTextBox = CType(LoadPointDataGridView.EditingControl, TextBox)
+            RemoveHandler _EditControlTextBox.KeyPress, AddressOf EditControlTextBox_KeyPress
             AddHandler _EditControlTextBox.KeyPress, AddressOf EditControlTextBox_KeyPress
         End If
     End Sub

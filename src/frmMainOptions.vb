@@ -8,7 +8,7 @@ Public Class frmMainOptions
     End Sub
 
     Private Sub btn_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_cancel.Click
-        ' Hiding keeps this instance, so Load will not run again when it is reshown.
+        ' Hiding ends ShowDialog without saving; the next ShowDialog runs Load again, which reads the stored option.
         Me.Hide()
     End Sub
 

@@ -88,7 +88,8 @@ Public Class frmOptions
     Private Sub RestoreFormValues()
         ' While this flag is set, the edge-distance and V-zone checkbox handlers do nothing, so
         ' filling the controls from the model does not write back into it. For example, restoring
-        ' would otherwise reset the V lengths to 0. Only those four handlers test the flag.
+        ' would otherwise reset the V lengths to 0. Only those four handlers and the automatic
+        ' radio's test the flag.
         _isDataRestore = True
         ' &*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&*&
         ' &*    Daten aus dem Datencontainer restaurieren &*
@@ -208,7 +209,7 @@ Public Class frmOptions
             Me.rBtn_manual.Checked = False
             Me.SetEnabled(Me.gbx_automatic, True)
             Me.SetEnabled(Me.gBx_manual, False)
-            _locPos.GeneralStatements.CalculatinMode = GeneralStatements.CalculationModeType.Predefined
+            If _isDataRestore = False Then _locPos.GeneralStatements.CalculatinMode = GeneralStatements.CalculationModeType.Predefined
 
         End If
     End Sub

@@ -249,6 +249,7 @@ Public Class frmSplashScreen
 
                         Dim wGraphics As Graphics = Graphics.FromImage(wBmp)
                         wGraphics.Clear(Color.White)
+                        wGraphics.Dispose()
 
                         flagImageList.Images.Add(wBmp)
                     End If
@@ -279,6 +280,7 @@ Public Class frmSplashScreen
 
                 Dim wGraphics As Graphics = Graphics.FromImage(wBmp)
                 wGraphics.Clear(Color.White)
+                wGraphics.Dispose()
 
                 flagImageList.Images.Add(wBmp)
             End If
@@ -357,6 +359,7 @@ Public Class frmSplashScreen
         ' Zeige Hersteller-Information
         Dim wAbout As New frmAbout()
         wAbout.ShowDialog()
+        wAbout.Dispose()
 
     End Sub
 End Class

@@ -128,6 +128,8 @@ Public Class InputFormTest
         start.Loads.IndividualLoadList.Add(New CRETPointLoad)
         Dim pos As CRETPosition = W.Open(start)
         Dim loads As Loads = pos.Loads
+        ' With a slab the joint's length is not typed in; with two other kinds it is again.
+        Assert.False(F.GeoUniLenNumEdit.Enabled)
         ' A kind of component 1 that keeps component 2 a slab asks about both load lists: No keeps them.
         Assert.Equal("Sollen die vorhandenen Einzellasten gelöscht werden?", MessageOf(Sub() F.GeoCom1UnitKindComboBox.SelectedIndex = 4, DialogResult.No))
         Assert.Equal(UnitKind.TBZ, pos.Geometry.Component1.ConstrUnitKind)
@@ -138,6 +140,7 @@ Public Class InputFormTest
         ' FBZ takes no line loads: they go without a question, and their table is hidden.
         Assert.Null(MessageOf(Sub() F.GeoCom2UnitKindComboBox.SelectedIndex = 1))
         Assert.Equal(UnitKind.FBZ, pos.Geometry.Component2.ConstrUnitKind)
+        Assert.True(F.GeoUniLenNumEdit.Enabled)
         Assert.Equal({0, 1}, {loads.LinearLoadList.Count, loads.IndividualLoadList.Count})
         Assert.False(F.LoadLinDataGridView.Visible)
 
@@ -235,6 +238,14 @@ Public Class InputFormTest
         Assert.False(F.ckBx_generalReinfDiameter.Enabled)
         F.ckBx_Comp2UserdefReinfchecked.Checked = False
         Assert.True(F.ckBx_generalReinfDiameter.Enabled)
+
+        ' A component without stored positions (from a file) shows none, not component 1's last.
+        Dim start As New CRETPosition
+        start.Geometry.Component1.Armouring.GetReinforcementPosition("ASX2").NumberOfItems = 8
+        start.Geometry.Component2.Armouring.Clear()
+        W.Open(start)
+        Assert.Equal(8, F.GeoBondReeinfCom1ASX2NbIComboBox.SelectedItem)
+        Assert.Null(F.GeoBondReeinfCom2ASX1NbIComboBox.SelectedItem)
     End Sub
 
 End Class

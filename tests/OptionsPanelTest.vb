@@ -44,6 +44,14 @@ Public Class OptionsPanelTest
         Assert.Equal(GeneralStatements.CalculationModeType.Predefined, Pos.GeneralStatements.CalculatinMode)
         Assert.True(type.Enabled)
         Assert.False(W.Ctl(Of DataGridView)("dgv_ThornManu").Visible)
+
+        ' A position with an edge distance, opened after a manual one, keeps its Derived mode.
+        W.Ctl(Of RadioButton)("rBtn_manual").Checked = True
+        Dim derived As New CRETPosition
+        derived.Geometry.BounderyConditions.EdgeDistanceChecked = True
+        derived.GeneralStatements.CalculatinMode = GeneralStatements.CalculationModeType.Derived
+        Assert.Equal(GeneralStatements.CalculationModeType.Derived, W.Open(derived).GeneralStatements.CalculatinMode)
+        Assert.True(W.Ctl(Of RadioButton)("rBtn_automatic").Checked)
     End Sub
 
     <Fact>

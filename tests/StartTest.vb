@@ -54,6 +54,23 @@ Public Class StartTest
         Assert.True(progress.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub TheProgressWindowClosesWhenTheMainWindowIsBuiltBeforeItIsShown()
+        If Not OwnProcess() Then Return
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Static
+        Dim progress As New frmProgressWindow
+        GetType(Program).GetField("ProgressWindow", flags).SetValue(Nothing, progress)
+        ' The window's thread is late: the main window reports that it is built before the window has a handle.
+        Dim thread As New Threading.Thread(Sub()
+                                               Threading.Thread.Sleep(500)
+                                               GetType(Program).GetMethod("ShowProgressWindow", flags).Invoke(Nothing, Nothing)
+                                           End Sub) With {.IsBackground = True}
+        thread.Start()
+        GetType(Program).GetMethod("InitializationFinalised", flags).Invoke(Nothing, {Nothing, EventArgs.Empty})
+        Assert.True(thread.Join(10000))
+        Assert.True(progress.IsDisposed)
+    End Sub
+
     ''' <summary>The settings of the main window as the file holds them.</summary>
     Private Shared Function Saved() As String()
         Setting.Load("", "Default")
