@@ -57,9 +57,9 @@ Partial Public Class frmInput
     ''' with it appended would not parse as Decimal, so "12" followed by "a" is blocked.
     ''' </summary>
     Private Sub EditControlTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        Dim i As Decimal
+        Dim value As Decimal
         If Char.IsControl(e.KeyChar) = False Then
-            e.Handled = Not Decimal.TryParse(_EditControlTextBox.Text & e.KeyChar, i)
+            e.Handled = Not Decimal.TryParse(_EditControlTextBox.Text & e.KeyChar, value)
         End If
     End Sub
 #End Region

@@ -34,15 +34,13 @@ Public Sub ModelPropertyChanged(ByVal sender As Object, ByVal e As System.Compon
                 CheckUnitJointMode()
 
             Case "UnitJoint.Length"
-                Dim txt As String = GeoUniLenNumEdit.Text
                 ' The box is rewritten only when the formatted model value differs, so text that
                 ' already formats the same is left as it is.
-                If txt <> _locPos.Geometry.UnitJoint.Length(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit)) Then
+                If GeoUniLenNumEdit.Text <> _locPos.Geometry.UnitJoint.Length(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit)) Then
                     GeoUniLenNumEdit.Text = _locPos.Geometry.UnitJoint.Length(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit))
                 End If
             Case "UnitJoint.JointDisalignmentX"
-                Dim txt As String = GeoUniDisXNumEdit.Text
-                If txt <> _locPos.Geometry.UnitJoint.JointDisalignmentX(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit)) Then
+                If GeoUniDisXNumEdit.Text <> _locPos.Geometry.UnitJoint.JointDisalignmentX(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit)) Then
                     GeoUniDisXNumEdit.Text = _locPos.Geometry.UnitJoint.JointDisalignmentX(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit))
                 End If
             Case "Component.ConcreteCovering"
@@ -97,10 +95,9 @@ Private Sub deleteLoads()
             If _locPos.Loads.LinearLoadList.Count > 0 Then
                 'Nur wenn etwas in der Liste ist soll gefragt werden 
                 'ob es gelöscht werden soll oder nicht.
-                Dim result1 As Boolean = (MessageBox.Show("Sollen die vorhandenen Linienlasten gelöscht werden?", "Bauteilart geändert!", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes)
                 ' Each list gets its own question, so answering No keeps that list and its table
                 ' unchanged.
-                If result1 Then
+                If MessageBox.Show("Sollen die vorhandenen Linienlasten gelöscht werden?", "Bauteilart geändert!", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     _locPos.Loads.LinearLoadList.Clear()
                     RefreshLineLoadTable()
 
@@ -115,8 +112,7 @@ Private Sub deleteLoads()
                 'Nur wenn etwas in der Liste ist soll gefragt werden 
                 'ob es gelöscht werden soll oder nicht.
 
-                Dim result2 As Boolean = (MessageBox.Show("Sollen die vorhandenen Einzellasten gelöscht werden?", "Bauteilart geändert!", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes)
-                If result2 Then
+                If MessageBox.Show("Sollen die vorhandenen Einzellasten gelöscht werden?", "Bauteilart geändert!", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     _locPos.Loads.IndividualLoadList.Clear()
                     RefreshPointLoadTable()
                 End If
@@ -182,8 +178,8 @@ Private Sub RestoreFormValues()
     ' The index is found by ValueListItem.Value rather than taken from the enum, so this list need
     ' not follow enum order. If no item matches, the selection stays as it was.
     For i As Integer = 0 To Me.GeoCom2UnitKindComboBox.Items.Count - 1
-        Dim comp2 As HDFrame.ValueListItem = CType(Me.GeoCom2UnitKindComboBox.Items(i), HDFrame.ValueListItem)
-        If CInt(comp2.Value) = CInt(Me._locPos.Geometry.Component2.ConstrUnitKind) Then
+        Dim kindItem As HDFrame.ValueListItem = CType(Me.GeoCom2UnitKindComboBox.Items(i), HDFrame.ValueListItem)
+        If CInt(kindItem.Value) = CInt(Me._locPos.Geometry.Component2.ConstrUnitKind) Then
 
             Me.GeoCom2UnitKindComboBox.SelectedIndex = i
             Exit For
@@ -297,7 +293,6 @@ Private Sub SetItemsVisibility()
             Me.GeoBondReeinfCom2ASYNbIComboBox.Visible = True
             Me.GeoBondReeinfCom2ASYNbILabel.Visible = True
             Me.GeoBondReeinfASYLabel.Visible = True
-            Me.GeoBondReeinfASX2Label.Visible = False
             Me.GeoBondReeinfASX2Label.Visible = True
             Me.GeoBondReeinfASX1Label.Text = "Asx1"
             Me.GeoBondReeinforceASX2TopLabel.Visible = True
@@ -326,8 +321,7 @@ Private Sub ReceivePositionButton_Click(ByVal sender As System.Object, ByVal e A
     'Before receiving the new values the values from form can put in temporary lists
     AcceptResults()
     If Not elem Is Nothing Then
-        Dim result1 As Boolean = (MessageBox.Show(My.Resources.ShouldThePositionBeOverwritten, My.Resources.Note, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes)
-        If result1 Then
+        If MessageBox.Show(My.Resources.ShouldThePositionBeOverwritten, My.Resources.Note, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
             ' The existing element with this position text is replaced by _locPos.
             Me.AppData.ReplaceElement(elem, _locPos)
         Else
@@ -345,9 +339,9 @@ Private Sub AcceptResults()
     _locPos.Results.ThrustThornList.Clear()
     ' If Width returns a fractional value, the conversion to Integer rounds halves to even, so 2.5
     ' cm gives 2 and 3.5 cm gives 4.
-    Dim strength As Integer = _locPos.Geometry.UnitJoint.Width(Measurement.Linear.cm)
+    Dim jointWidthCm As Integer = _locPos.Geometry.UnitJoint.Width(Measurement.Linear.cm)
     Dim imperfection As Boolean
-    If _locPos.Geometry.UnitJoint.FireResistance = 0 Then
+    If _locPos.Geometry.UnitJoint.FireResistance = UnitJoint.FireResistanceType.Not_required Then
         imperfection = True
     Else
         imperfection = True 'in future could be differencing
@@ -358,7 +352,7 @@ Private Sub AcceptResults()
         ' A selectedIndex outside 0..Count-1 adds nothing, so the status becomes NotCalculated.
         If _Calculation.ResultList.Count > _Calculation.selectedIndex And _Calculation.selectedIndex >= 0 Then
             For k As Integer = 0 To _Calculation.ResultList(_Calculation.selectedIndex).calcList().Count - 1
-                _locPos.Results.ThrustThornList.Add(_Calculation.ResultList(_Calculation.selectedIndex).calcList()(k), strength, imperfection)
+                _locPos.Results.ThrustThornList.Add(_Calculation.ResultList(_Calculation.selectedIndex).calcList()(k), jointWidthCm, imperfection)
             Next
 
         End If
@@ -422,7 +416,6 @@ Public Sub CheckUnitJointMode()
 
 End Sub
 Public Sub SetComUnitJointModeVisibleMan()
-    Dim isVisible As Boolean = True
     GeoUniLenNumEdit.Enabled = True
 
     ' ST and any kind not listed fall into Case Else. There all three dimensions are shown, and
@@ -558,7 +551,7 @@ End Sub
 
     End Sub
 
-    Private Sub LoadsForwardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeometryContinueButton.Click
+    Private Sub GeometryContinueButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeometryContinueButton.Click
         Dim parentTabControl As TabControl = tp_loads.Parent
         ' This stops at the last tab, so the index never goes past TabCount - 1.
         If parentTabControl.SelectedIndex < parentTabControl.TabCount - 1 Then
@@ -567,7 +560,7 @@ End Sub
 
     End Sub
 
-    Private Sub GeometryForwardButton_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeometryForwardButton.Click
+    Private Sub GeometryForwardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeometryForwardButton.Click
         Dim parentTabControl As TabControl = tp_geometry.Parent
         If parentTabControl.SelectedIndex < parentTabControl.TabCount - 1 Then
             parentTabControl.SelectedIndex += 1

@@ -20,17 +20,17 @@ Partial Public Class frmInput
     ''' <summary>
     ''' Set User Defined Combobox Nb
     ''' </summary>
-    ''' <param name="Comp"></param>
+    ''' <param name="ReinfPos"></param>
     ''' <param name="NbiComboBox"></param>
     ''' <remarks></remarks>
-    Public Sub setUserdefinedReinforcementBarCount(ByVal Comp As ReinforcementPosition, ByVal NbiComboBox As ComboBox)
+    Public Sub setUserdefinedReinforcementBarCount(ByVal ReinfPos As ReinforcementPosition, ByVal NbiComboBox As ComboBox)
 
         Dim found As Boolean = False
 
         ' A missing position leaves the current selection untouched. The diameter method falls
         ' back to index 0 in that case instead.
-        If Not (Comp Is Nothing) Then
-            Dim selectedNb As Integer = Comp.NumberOfItems
+        If Not (ReinfPos Is Nothing) Then
+            Dim selectedNb As Integer = ReinfPos.NumberOfItems
             'now compare the theoretical possible values
             Dim i As Integer
             For i = 0 To NbiComboBox.Items.Count - 1
@@ -153,7 +153,7 @@ Partial Public Class frmInput
             ckBx_comp1userdefReinfchecked.Enabled = False
             ckBx_Comp2UserdefReinfchecked.Enabled = False
         Else
-            'Deactivate both component 1 and 2 userdefinedvariable,
+            'Deactivate the global diameter
             _locPos.Geometry.UnitJoint.GeneralReinfChecked = False
             cbBx_generalReinfDiameter.Enabled = False
             'set image
@@ -239,7 +239,7 @@ Partial Public Class frmInput
 
             'Disable global Diameter checkbox
             ckBx_generalReinfDiameter.Enabled = False
-            'Deactivate both component 1 and 2 userdefinedvariable,
+            'Disable global Diameter combobox
             cbBx_generalReinfDiameter.Enabled = False
         Else
             Comp1InputFadeout()
@@ -402,7 +402,7 @@ Partial Public Class frmInput
             _locPos.Geometry.Component2.Armouring.UserReinforcementchecked = True
             'Disable global Diameter checkbox
             ckBx_generalReinfDiameter.Enabled = False
-            'Deactivate both component 1 and 2 userdefinedvariable,
+            'Disable global Diameter combobox
             cbBx_generalReinfDiameter.Enabled = False
         Else
             Comp2InputFadeout()

@@ -143,7 +143,7 @@ Partial Public Class frmInput
             ' back the previous value. Parsing uses the current culture, as CDbl does when the
             ' value is written back.
             e.Cancel = Not Double.TryParse(e.FormattedValue.ToString(), value)
-            If Not Double.TryParse(e.FormattedValue.ToString(), value) Then LoadLinDataGridView.CancelEdit()
+            If e.Cancel Then LoadLinDataGridView.CancelEdit()
         End If
     End Sub
 
@@ -217,7 +217,7 @@ Partial Public Class frmInput
     End Sub
 
     Private Sub LoadPointDataGridView_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles LoadPointDataGridView.CellEndEdit
-        ' As for line loads: the cell again, after Mono's late commit.
+        ' As for line loads: take the cell again, after Mono's late commit.
         LoadPointDataGridView_CellValidated(sender, e)
         _PointLoadBeginEdit = False
     End Sub
@@ -244,7 +244,7 @@ Partial Public Class frmInput
         If _PointLoadBeginEdit Then
             ' Non-numeric input is rejected the same way as in the line load table.
             e.Cancel = Not Double.TryParse(e.FormattedValue.ToString(), value)
-            If Not Double.TryParse(e.FormattedValue.ToString(), value) Then LoadPointDataGridView.CancelEdit()
+            If e.Cancel Then LoadPointDataGridView.CancelEdit()
         End If
     End Sub
 
@@ -390,7 +390,6 @@ Partial Public Class frmInput
                 tc_frmInput.SelectedIndex = tc_frmInput.TabPages.IndexOf(tp_armouring)
 
         End Select
-        Return
     End Sub
 
 #End Region

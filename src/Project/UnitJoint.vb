@@ -341,13 +341,13 @@ Namespace Project
         ''' Adds a result dowel from a calculated one. Its load degree uses the resistance of the
         ''' calculation (joint width in whole cm, imperfection), so it is the calculation's.
         ''' </summary>
-        Public Overloads Sub Add(ByVal item As CalculationItem, ByVal strength As Integer, ByVal imperfection As Boolean)
+        Public Overloads Sub Add(ByVal item As CalculationItem, ByVal jointWidthCm As Integer, ByVal imperfection As Boolean)
             Dim thorn As New ThrustThorn
             thorn.Designation = item.th_name
             thorn.PlaceXDirection(Linear.mm) = item.th_pl_X_dir
             thorn.PlaceYDirection(Linear.mm) = item.th_pl_Y_dir
             thorn.Force = item.force
-            thorn.LoadDegree = item.force / Calculation.ThornResistance(item.th_name, strength, item.ConcreteStrength, imperfection)
+            thorn.LoadDegree = item.force / Calculation.ThornResistance(item.th_name, jointWidthCm, item.ConcreteStrength, imperfection)
             Add(thorn)
         End Sub
 
