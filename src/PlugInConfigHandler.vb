@@ -44,10 +44,7 @@ Public Class PlugInConfigHandler
                 Return
             End If
             Dim plugIn As Assembly = Assembly.LoadFrom(pluginFileName)
-            Dim Types() As Type = plugIn.GetTypes()
-            Dim idx As Integer = 0
-            While (idx < Types.Length)
-                Dim plugInType As Type = Types(idx)
+            For Each plugInType As Type In plugIn.GetTypes()
                 If plugInType.IsClass Then
                     ' Matches the interface by simple name only, so any interface named like
                     ' IPlugIn qualifies.
@@ -74,8 +71,7 @@ Public Class PlugInConfigHandler
                         End If
                     End If
                 End If
-                idx = idx + 1
-            End While
+            Next
         Catch ex As Exception
             ' Any failure is traced and ends this entry, including a load error, a bad icon
             ' stream or an AutoInstance constructor throwing. Proxies already added stay in

@@ -17,13 +17,13 @@ Public Class Program
         Setting.Load("", "Default")
 
         ' Zeige Splash-Screen an
-        Dim wSp As New frmSplashScreen()
+        Dim wSplash As New frmSplashScreen()
 
-        wSp.ShowDialog()
+        wSplash.ShowDialog()
 
         ' Closing the splash screen without starting ends the program before the main form is
         ' built.
-        If wSp.Aborted Then
+        If wSplash.Aborted Then
             Exit Sub
         End If
 

@@ -22,9 +22,7 @@ Public Class frmAbout
 
         _Plus = ApplicationServices.GetInstance.GetService(GetType(IHiddenplusService))
         If _Plus IsNot Nothing Then
-            ' The cast throws InvalidCastException if the service does not also implement
-            ' INotifyPropertyChanged.
-            AddHandler CType(_Plus, System.ComponentModel.INotifyPropertyChanged).PropertyChanged, AddressOf Plus_PropertyChanged
+            AddHandler _Plus.PropertyChanged, AddressOf Plus_PropertyChanged
 
         End If
 
@@ -139,7 +137,7 @@ Public Class frmAbout
         If _Plus IsNot Nothing Then
             ' Removes the handler added in the constructor, so the service stops calling back into
             ' this closed form.
-            RemoveHandler CType(_Plus, System.ComponentModel.INotifyPropertyChanged).PropertyChanged, AddressOf Plus_PropertyChanged
+            RemoveHandler _Plus.PropertyChanged, AddressOf Plus_PropertyChanged
 
         End If
     End Sub

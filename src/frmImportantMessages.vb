@@ -73,19 +73,19 @@ Public Class frmImportantMessages
             End If
 
 
-            Dim Index2 As Integer
+            Dim imageIndex As Integer
 
             For Index As Integer = 0 To _CretGuard.GuardInfoList.Count - 1
                 ' Icon mapping is Information 1, Warning 2, any other status 3. These rows have no
                 ' ID column.
-                If (CType(_CretGuard.GuardInfoList(Index), CretGuardInfo).Status = CretGuardInfo.statustype.Information) Then
-                    Index2 = 1
-                ElseIf (CType(_CretGuard.GuardInfoList(Index), CretGuardInfo).Status = CretGuardInfo.statustype.Warning) Then
-                    Index2 = 2
+                If (_CretGuard.GuardInfoList(Index).Status = CretGuardInfo.statustype.Information) Then
+                    imageIndex = 1
+                ElseIf (_CretGuard.GuardInfoList(Index).Status = CretGuardInfo.statustype.Warning) Then
+                    imageIndex = 2
                 Else
-                    Index2 = 3
+                    imageIndex = 3
                 End If
-                Item = New ListViewItem(CType(_CretGuard.GuardInfoList(Index), CretGuardInfo).Message, Index2)
+                Item = New ListViewItem(_CretGuard.GuardInfoList(Index).Message, imageIndex)
                 .Items.Add(Item)
             Next Index
 
@@ -121,8 +121,7 @@ Public Class frmImportantMessages
                 End If
                 tp_Calculation.ImageIndex = 0
                 For Index As Integer = 0 To _CalcInfo.status.ErrorList.Count - 1
-                    ' Each ErrorList entry must be an Exception, or the cast throws.
-                    Item = New ListViewItem(CType(_CalcInfo.status.ErrorList(Index), Exception).Message, 2)
+                    Item = New ListViewItem(_CalcInfo.status.ErrorList(Index).Message, 2)
                     .Items.Add(Item)
                 Next Index
                 For Index As Integer = 0 To _CalcInfo.status.WarningsList.Count - 1
@@ -142,7 +141,7 @@ Public Class frmImportantMessages
                 ' information are not shown.
                 tp_Calculation.ImageIndex = 1
                 For Index As Integer = 0 To _CalcInfo.status.ErrorList.Count - 1
-                    Item = New ListViewItem(CType(_CalcInfo.status.ErrorList(Index), Exception).Message, 1)
+                    Item = New ListViewItem(_CalcInfo.status.ErrorList(Index).Message, 1)
                     .Items.Add(Item)
                 Next Index
             End If

@@ -4,7 +4,7 @@ Imports HDFrame.HelpFunction
 Imports CRET.Graphic
 Imports CRET.Project
 ''' <summary>
-''' This is the main window. The project, component and input forms share the left InputPanel, and
+''' This is the main window's work area. The project, component and input forms share the left InputPanel, and
 ''' the graphics form fills GraphicPanel.
 ''' </summary>
 Public Class frmInputMain
@@ -45,10 +45,9 @@ Public Class frmInputMain
         m_Input.Show()
 
         'Docking frmRightArea
-        Dim m_x As New frmRightArea
-        DockWinInControl(m_x, GraphicPanel)
-        m_x.Show()
-        Return
+        Dim rightArea As New frmRightArea
+        DockWinInControl(rightArea, GraphicPanel)
+        rightArea.Show()
     End Sub
 
     ''' <summary>Neuen Typ '<see cref="T:HDFrame.Data.StructureElement"/>' gewählt</summary>
@@ -67,7 +66,6 @@ Public Class frmInputMain
         Else
             AppData.ActivateForm(m_Input)
         End If
-        Return
     End Sub
 
 

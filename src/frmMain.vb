@@ -68,7 +68,7 @@ Public Class frmMain
         AppLoadSave.Filter = "CRET (*.cre)|*.cre"
 
         'Restore previous window state
-        Me.WindowState = HelpFunction.ParseEnum(Of FormWindowState)(Setting.GetValue("MainForm", "WindowState", FormWindowState.Normal.ToString).ToString)
+        Me.WindowState = HelpFunction.ParseEnum(Of FormWindowState)(Setting.GetValue("MainForm", "WindowState", FormWindowState.Normal.ToString))
         ' Minimized is never saved by SaveSettings. It is still mapped to Normal so a hand-edited
         ' setting cannot start the window minimized.
         If Me.WindowState = FormWindowState.Minimized Then
@@ -77,7 +77,7 @@ Public Class frmMain
         End If
         ' Applied again after the window state is restored, because that state change resizes the
         ' container and can move the splitter.
-        SplitContainer1.SplitterDistance = CInt(Setting.GetValue("MainForm", "Splitter_V", SplitContainer1.SplitterDistance))
+        SplitContainer1.SplitterDistance = Setting.GetValue("MainForm", "Splitter_V", SplitContainer1.SplitterDistance)
 
         'Set window caption
         SetWindowText()
@@ -97,8 +97,7 @@ Public Class frmMain
 
         _Plus = CType(CRET.Project.ApplicationServices.GetInstance.GetService(GetType(Interfaces.IHiddenplusService)), Interfaces.IHiddenplusService)
         If Not _Plus Is Nothing Then
-            ' The service must also implement INotifyPropertyChanged, or this cast throws.
-            AddHandler CType(_Plus, System.ComponentModel.INotifyPropertyChanged).PropertyChanged, AddressOf Plus_PropertyChanged
+            AddHandler _Plus.PropertyChanged, AddressOf Plus_PropertyChanged
             SetPlusHighlighting()
         End If
 
@@ -264,17 +263,16 @@ Public Class frmMain
     End Sub
 
     Private Sub LoadSettings()
-        ' Stored values are strings and CInt converts them. Each default is the current designer
-        ' value, so a first start keeps the layout.
-        Me.Left = CInt(Setting.GetValue("MainForm", "Left", Me.Left))
-        Me.Top = CInt(Setting.GetValue("MainForm", "Top", Me.Top))
-        Me.Height = CInt(Setting.GetValue("MainForm", "Height", Me.Size.Height))
-        Me.Width = CInt(Setting.GetValue("MainForm", "Width", Me.Size.Width))
+        ' Stored values are strings, read as Integer like their defaults. Each default is the
+        ' current designer value, so a first start keeps the layout.
+        Me.Left = Setting.GetValue("MainForm", "Left", Me.Left)
+        Me.Top = Setting.GetValue("MainForm", "Top", Me.Top)
+        Me.Height = Setting.GetValue("MainForm", "Height", Me.Size.Height)
+        Me.Width = Setting.GetValue("MainForm", "Width", Me.Size.Width)
 
-        SplitContainer1.SplitterDistance = CInt(Setting.GetValue("MainForm", "Splitter_V", SplitContainer1.SplitterDistance))
-        Dim strCode As String = String.Empty
+        SplitContainer1.SplitterDistance = Setting.GetValue("MainForm", "Splitter_V", SplitContainer1.SplitterDistance)
         ' With no stored design code, an empty string is passed on.
-        mDesignCode.SetCodeAsString((CType(HDFrame.Setting.GetValue("MainForm", "DesignCode", strCode), String)))
+        mDesignCode.SetCodeAsString(HDFrame.Setting.GetValue("MainForm", "DesignCode", String.Empty))
     End Sub
 
     Private Sub SaveSettings()

@@ -102,7 +102,7 @@ Public Class frmOptions
         Me.cBx_OptimationMode.Text = _locPos.GeneralStatements.CalculatinMode.ToString()
 
         'Bounderyconditions
-        Me.nEd_thornCount.Value = CDbl(_locPos.Geometry.BounderyConditions.NumberOfThorns)
+        Me.nEd_thornCount.Value = _locPos.Geometry.BounderyConditions.NumberOfThorns
         Me.nEd_EdgeDist.Value = _locPos.Geometry.BounderyConditions.EdgeDistance(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit))
         Me.nEd_InterDist.Value = _locPos.Geometry.BounderyConditions.IntermediateDistance(_locMeasureUnit.MainLinearUnit).ToString(_locMeasureUnit.Format(_locMeasureUnit.MainLinearUnit))
         Me.ckBx_NumOfThorn.Checked = _locPos.Geometry.BounderyConditions.NumberOfThornsChecked
@@ -304,7 +304,7 @@ Public Class frmOptions
         If _TrustThornBeginEdit AndAlso Me.dgv_ThornManu.Columns(e.ColumnIndex) IsNot Me.Designation Then
             Dim dValue As Double
             e.Cancel = Not Double.TryParse(e.FormattedValue.ToString, dValue)
-            If Not Double.TryParse(e.FormattedValue.ToString, dValue) Then Me.dgv_ThornManu.CancelEdit()
+            If e.Cancel Then Me.dgv_ThornManu.CancelEdit()
         End If
     End Sub
 
@@ -338,9 +338,6 @@ Public Class frmOptions
         addThrust.Designation = Me.Designation.Items(0).ToString
 
 
-        'ÄM pre-selection of the text field "No of the share dowel"
-        Dim i As Integer = _locPos.Geometry.BounderyConditions.ThrustThornList.Count + 1
-
         _locPos.Geometry.BounderyConditions.ThrustThornList.Add(addThrust)
 
         ' sort List
@@ -354,9 +351,8 @@ Public Class frmOptions
     End Sub
 
     Private Sub btn_ThrustThornDel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_ThrustThornDel.Click
-        Dim delItem As Integer
         Dim selectedCells As DataGridViewSelectedCellCollection
-        Dim selectetColNumber As List(Of Integer)
+        Dim selectedRowIndices As List(Of Integer)
         Dim i As Integer
 
         If Me.dgv_ThornManu.CurrentRow Is Nothing Then Exit Sub
@@ -366,21 +362,21 @@ Public Class frmOptions
             If selectedCells.Count = 0 Then Exit Sub
 
             ' The selected cells are collapsed to distinct row indices and sorted ascending.
-            selectetColNumber = New List(Of Integer)
+            selectedRowIndices = New List(Of Integer)
 
             For i = 0 To selectedCells.Count - 1
-                If Not selectetColNumber.Contains(selectedCells(i).RowIndex) Then
-                    selectetColNumber.Add(selectedCells(i).RowIndex)
+                If Not selectedRowIndices.Contains(selectedCells(i).RowIndex) Then
+                    selectedRowIndices.Add(selectedCells(i).RowIndex)
                 End If
             Next
-            selectetColNumber.Sort()
+            selectedRowIndices.Sort()
 
             'da auch mehrere gelöscht werden, muss von hinten an gelöscht werden
-            For i = selectetColNumber.Count - 1 To 0 Step -1
-                Me.dgv_ThornManu.Rows.RemoveAt(selectetColNumber(i))
+            For i = selectedRowIndices.Count - 1 To 0 Step -1
+                Me.dgv_ThornManu.Rows.RemoveAt(selectedRowIndices(i))
                 ' The grid row and the list entry are removed at the same index so that row i
                 ' keeps matching ThrustThornList item i.
-                _locPos.Geometry.BounderyConditions.ThrustThornList.RemoveAt(selectetColNumber(i))
+                _locPos.Geometry.BounderyConditions.ThrustThornList.RemoveAt(selectedRowIndices(i))
             Next
             Me.RefreshThrustThornTable()
         End If

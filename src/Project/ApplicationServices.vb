@@ -13,7 +13,7 @@ Namespace Project
 
 #Region "Constructor"
         ''' <summary>
-        ''' Registers the program's services once, on the first request.
+        ''' Only GetInstance creates the registry; it registers the services there.
         ''' </summary>
         Private Sub New()
         End Sub

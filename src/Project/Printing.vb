@@ -255,7 +255,7 @@ Namespace Project
             Public Cells() As String
             Public Columns() As Single
             ''' <summary>How many cells from the left are left-aligned.</summary>
-            Public Left As Integer = Integer.MaxValue
+            Public LeftColumns As Integer = Integer.MaxValue
             Public Bold, Rule As Boolean
             Public SpaceBefore As Single
             ''' <summary>The header row of the table this row belongs to.</summary>
@@ -290,12 +290,12 @@ Namespace Project
 
         ''' <summary>Starts a table with its header row; Row adds its rows.</summary>
         Public Sub Table(ByVal columns() As Single, ByVal leftColumns As Integer, ByVal ParamArray header() As String)
-            _Header = New Line With {.Cells = header, .Columns = columns, .Left = leftColumns, .Bold = True, .Rule = True, .SpaceBefore = 0.5}
+            _Header = New Line With {.Cells = header, .Columns = columns, .LeftColumns = leftColumns, .Bold = True, .Rule = True, .SpaceBefore = 0.5}
             _Lines.Add(_Header)
         End Sub
 
         Public Sub Row(ByVal bold As Boolean, ByVal ParamArray cells() As String)
-            _Lines.Add(New Line With {.Cells = cells, .Columns = _Header.Columns, .Left = _Header.Left, .Bold = bold, .Header = _Header})
+            _Lines.Add(New Line With {.Cells = cells, .Columns = _Header.Columns, .LeftColumns = _Header.LeftColumns, .Bold = bold, .Header = _Header})
         End Sub
 
         ''' <summary>Starts again on page 1 (each print or preview runs the pages anew).</summary>
@@ -340,7 +340,7 @@ Namespace Project
             For i As Integer = 0 To line.Cells.Length - 1
                 Dim x As Single = bounds.Left + line.Columns(i) * bounds.Width
                 right = If(i < line.Columns.Length - 1, bounds.Left + line.Columns(i + 1) * bounds.Width - h / 2, bounds.Right)
-                Text(g, line.Cells(i), If(line.Bold, bold, normal), New RectangleF(x, y, right - x, h), If(i >= line.Left, StringAlignment.Far, StringAlignment.Near))
+                Text(g, line.Cells(i), If(line.Bold, bold, normal), New RectangleF(x, y, right - x, h), If(i >= line.LeftColumns, StringAlignment.Far, StringAlignment.Near))
             Next
             If line.Rule Then g.DrawLine(Pens.Gray, bounds.Left, y + h, right, y + h)
             Return y + h
