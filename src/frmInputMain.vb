@@ -4,8 +4,8 @@ Imports HDFrame.HelpFunction
 Imports CRET.Graphic
 Imports CRET.Project
 ''' <summary>
-''' This is the main window's work area. The project, component and input forms share the left InputPanel, and
-''' the graphics form fills GraphicPanel.
+''' This is the main window's work area. The project, component and input forms share the left
+''' InputPanel, and the graphics form fills GraphicPanel.
 ''' </summary>
 Public Class frmInputMain
 

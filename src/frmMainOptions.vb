@@ -8,7 +8,8 @@ Public Class frmMainOptions
     End Sub
 
     Private Sub btn_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_cancel.Click
-        ' Hiding ends ShowDialog without saving; the next ShowDialog runs Load again, which reads the stored option.
+        ' Hiding ends ShowDialog without saving; the next ShowDialog runs Load again, which reads
+        ' the stored option.
         Me.Hide()
     End Sub
 
